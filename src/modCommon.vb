@@ -47,7 +47,7 @@ Module modCommon
 
     'プログラムのフォルダ
     Public Function Get_AppPath() As String
-        Return Application.StartupPath.TrimEnd(System.IO.Path.DirectorySeparatorChar)
+        Return My.Application.Info.DirectoryPath.TrimEnd(System.IO.Path.DirectorySeparatorChar)
     End Function
 
     Public Function Get_AppPath2() As String
