@@ -35,9 +35,11 @@ Namespace GarrolioDateTimePicker
             MyBase.OnValueChanged(e)
         End Sub
 
-        Protected Overrides Sub OnCloseUp(e As EventArgs)
+        ' Picking the date that the blank picker holds raises no ValueChanged, and Mono raises no
+        ' CloseUp, so a click on the picker shows its date.
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             Set_Blank(False)
-            MyBase.OnCloseUp(e)
+            MyBase.OnMouseDown(e)
         End Sub
 
         Private Sub Set_Blank(blnValue As Boolean)
