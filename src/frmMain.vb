@@ -25,8 +25,8 @@ Public Class frmMain
             Exit Sub
         End If
 
-        ' MultiSelect is turned on for the export and set back once DGV2CSV returns. The suggested
-        ' file name ends in today's date as yyyyMMdd.
+        ' MultiSelect is turned on for the export and set back once the save dialog is cancelled or
+        ' DGV2CSV returns. The suggested file name ends in today's date as yyyyMMdd.
         dgvData.MultiSelect = True 'マルチセレクトを許可
         'CSVファイル保存名を指定
         strFName = Save_FileName("薬品マスタ 投与チェック" & Date.Today.ToString("yyyyMMdd") & ".csv", Get_AppPath2(), strFilter, "保存するファイル名")
@@ -36,13 +36,13 @@ Public Class frmMain
         If strFName.Length > 0 Then
             'DataGridView -> CSVファイル
             intRtn = DGV2CSV(dgvData, strFName)
-            dgvData.MultiSelect = False 'マルチセレクト不可
             If intRtn = 0 Then
                 MessageBox.Show(strFName & "で保存しました。", "CSV出力", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("エラーが発生しました。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
+        dgvData.MultiSelect = False 'マルチセレクト不可
 
     End Sub
 
@@ -60,7 +60,10 @@ Public Class frmMain
         strOrder = " ORDER BY kananame"
 
         ' intWSearch is 1 while the query runs and the grid fills, and is set back to 0 after
-        ' Set_Data returns. Set_Data catches its own exceptions.
+        ' Set_Data returns. Set_Data catches its own exceptions. A click during the fill is ignored.
+        If intWSearch = 1 Then
+            Exit Sub
+        End If
         intWSearch = 1
 
         ' srycd is renamed to srycd1 because tbl_tensuplus2.* brings a second srycd column.
@@ -279,7 +282,7 @@ Public Class frmMain
         Catch ex As Exception
             ' A connection failure is recognised only by this Japanese text in the exception
             ' message. Any other error is shown with its raw message.
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 NpgsqlConnOpen = False
             Else
@@ -399,7 +402,7 @@ Public Class frmMain
 
                 With dgvData
                     ' The grid stays hidden while rows are added. DoEvents on each row lets other
-                    ' UI events, including another button click, run in the middle of the fill.
+                    ' UI events run in the middle of the fill; cmdSearch_Click ignores a second click.
                     .Visible = False
 
                     Do While (1 = 1)
@@ -505,10 +508,9 @@ Public Class frmMain
                             Next
                         End If
 
-                        ' yakkakjncd must hold at least four characters; a shorter value makes
-                        ' Substring throw. The Catch then ends the fill, keeping only the rows
-                        ' added so far. The four-character prefix is what Get_YakkoName receives.
-                        strCode = NpgsqlDataRdr("yakkakjncd").ToString.Trim.Substring(0, 4)
+                        ' The first four characters of yakkakjncd (fewer when it is shorter) are
+                        ' what Get_YakkoName receives.
+                        strCode = Strings.Left(NpgsqlDataRdr("yakkakjncd").ToString.Trim, 4)
                         strBuf = Get_YakkoName(strCode)
                         .Rows(intRow).Cells(40).Value = strCode & "-" & strBuf '薬効
 
@@ -752,13 +754,13 @@ Public Class frmMain
     ''' <summary>
     ''' Reads data.fix as Shift_JIS comma-separated lines, each needing at least two fields, code
     ''' then name. It fills the efficacy combo and the parallel arrays strYakkoCode and strYakkoName
-    ''' from index 1, since the count is raised before storing. Any exception returns 1 with no
-    ''' message and keeps whatever was loaded so far.
+    ''' from index 1, since the count is raised before storing. Any exception shows its message,
+    ''' returns 1 and keeps whatever was loaded so far. The file is closed in every case.
     ''' </summary>
     Private Function Set_Yakko() As Integer
         Dim strFileName As String = ""
         Dim strText As String
-        Dim objInFile As Microsoft.VisualBasic.FileIO.TextFieldParser
+        Dim objInFile As Microsoft.VisualBasic.FileIO.TextFieldParser = Nothing
         Dim strValue As String()
 
         Try
@@ -784,7 +786,10 @@ Public Class frmMain
             Loop
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return 1
+        Finally
+            If objInFile IsNot Nothing Then objInFile.Close()
         End Try
 
         Return 0
