@@ -53,7 +53,7 @@ Public Class frmMain
         ' compared as text.
         Dim strWhere As String = " WHERE yukoedymd='99999999' AND ykzkbn<>0"
         Dim strTable As String, strOrder As String
-        Dim cColon As Char()
+        Dim cHyphen As Char()
         Dim strSplits As String(), strWork As String
         Dim strUnion As String = "", strWK As String
 
@@ -84,9 +84,9 @@ Public Class frmMain
 
             '薬剤区分
             If cmbSDrugKubun.Text.Length > 0 Then
-                cColon = "-"
+                cHyphen = "-"
 
-                strSplits = cmbSDrugKubun.Text.Split(cColon)
+                strSplits = cmbSDrugKubun.Text.Split(cHyphen)
                 ' Combo entries have the form "code-name", so "4-注射薬" adds ykzkbn=4. Text without
                 ' exactly one hyphen, or with a non-numeric code part, adds no filter.
                 If strSplits.Length = 2 AndAlso IsNumeric(strSplits(0)) Then
@@ -96,9 +96,9 @@ Public Class frmMain
 
             '毒麻区分
             If cmbSMadoku.Text.Length > 0 Then
-                cColon = "-"
+                cHyphen = "-"
 
-                strSplits = cmbSMadoku.Text.Split(cColon)
+                strSplits = cmbSMadoku.Text.Split(cHyphen)
                 If strSplits.Length = 2 AndAlso IsNumeric(strSplits(0)) Then
                     strWhere = strWhere & " AND madokukbn=" & strSplits(0)
                 End If
@@ -106,9 +106,9 @@ Public Class frmMain
 
             '薬効区分
             If cmbSYakko.Text.Length > 0 Then
-                cColon = "-"
+                cHyphen = "-"
 
-                strSplits = cmbSYakko.Text.Split(cColon)
+                strSplits = cmbSYakko.Text.Split(cHyphen)
                 ' Unlike the two combos above, the code part is not checked for being numeric
                 ' here. Convert_Yakko_Where builds the condition, and an empty result adds
                 ' nothing.
@@ -140,9 +140,9 @@ Public Class frmMain
 
             '一般名
             If cmbGenericName.Text.Length > 0 Then
-                cColon = "-"
+                cHyphen = "-"
 
-                strSplits = cmbGenericName.Text.Split(cColon)
+                strSplits = cmbGenericName.Text.Split(cHyphen)
                 ' The code part is used as a prefix of yakkakjncd, so a shorter code selects every
                 ' drug whose code starts with it.
                 If strSplits.Length = 2 Then
